@@ -13,12 +13,11 @@ Public Class Form_About
     End Sub
 
     Private Sub Label_C_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_C.Click
-        ' On .NET Framework, Process.Start opens a URL in the default browser; this is the same
-        ' address Label_C shows.
-        Process.Start(WEB_Site_URL)
+        ' my_OpenURL opens a URL in the default browser; this is the same address Label_C shows.
+        my_OpenURL(WEB_Site_URL)
     End Sub
 
     Private Sub Label_Icons_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Icons.Click
-        Process.Start(DAT_Icons_URL)
+        my_OpenURL(DAT_Icons_URL)
     End Sub
 End Class

@@ -15,6 +15,8 @@ Public Class Form_Config
     ''' before Application.Exit() so it is already True while the other forms close.
     ''' </summary>
     Private Sub Form_Config_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono's Application.Exit fires FormClosing again on the form that calls it.
+        If PRG_Exit Then Exit Sub
         If Form_Delayer.Visible = False Then
             PRG_Exit = True
             Application.Exit()
@@ -129,11 +131,11 @@ Public Class Form_Config
             End Try
 
             Try
-                ' Splits at the last backslash. "C:\dir\app.exe" (14 chars, last "\" at 7) gives
-                ' "app.exe" and "C:\dir\". With no backslash, the whole text is the name and the
-                ' directory is "".
-                PRV_PathFileName = Microsoft.VisualBasic.Right(PRV_FileName, PRV_FileName.Length - InStrRev(PRV_FileName, "\"))
-                PRV_PathDir = Microsoft.VisualBasic.Left(PRV_FileName, InStrRev(PRV_FileName, "\"))
+                ' Splits at the last directory separator ("\" on Windows, "/" under Mono).
+                ' "C:\dir\app.exe" (14 chars, last "\" at 7) gives "app.exe" and "C:\dir\". With
+                ' no separator, the whole text is the name and the directory is "".
+                PRV_PathFileName = Microsoft.VisualBasic.Right(PRV_FileName, PRV_FileName.Length - InStrRev(PRV_FileName, System.IO.Path.DirectorySeparatorChar))
+                PRV_PathDir = Microsoft.VisualBasic.Left(PRV_FileName, InStrRev(PRV_FileName, System.IO.Path.DirectorySeparatorChar))
                 ' A missing file gets the "[not found]" prefix and a gray row, whatever its
                 ' status.
                 If IO.File.Exists(PRV_PathDir & PRV_PathFileName) = False Then
@@ -491,7 +493,7 @@ Public Class Form_Config
             If InStr(PRV_ProcessName, "/") > 0 Then
                 PRV_ProcessName = Microsoft.VisualBasic.Trim(Microsoft.VisualBasic.Left(PRV_ProcessName, InStr(PRV_ProcessName, "/") - 1))
             End If
-            System.Diagnostics.Process.Start("http://www.processlibrary.com/search/?q=" & PRV_ProcessName)
+            my_OpenURL("http://www.processlibrary.com/search/?q=" & PRV_ProcessName)
         Catch ex As Exception
         End Try
 

@@ -248,6 +248,7 @@ Partial Class Form_Delayer
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "Form_Delayer"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "My Startup Delayer"
         CType(Me.PictureBox_Icon, System.ComponentModel.ISupportInitialize).EndInit()

@@ -7,6 +7,9 @@ Public Class Form_Delayer
     Dim PRV_Timer, PRV_TimerHKEY, PRV_TimerUSER, PRV_ExeType As Integer
 
     Private Sub Form_Delayer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' Mono's Application.Exit fires FormClosing again on the form that calls it: once the
+        ' program is exiting, there is nothing more to do here.
+        If PRG_Exit Then Exit Sub
         ' While programs are still waiting, the user must confirm the exit, because closing drops
         ' every launch that has not happened yet.
         If PRV_Countdown Then
@@ -30,6 +33,7 @@ Public Class Form_Delayer
                 End If
             End While
             NotifyIcon_MSD.Visible = False
+            PRG_Exit = True
             Application.Exit()
         End If
     End Sub
