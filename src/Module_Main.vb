@@ -118,8 +118,9 @@ Public Module Module_Main
     ''' in DAT_Path. With my_UTF8 the file is read and written as UTF-8.
     ''' </summary>
     Private Function Config_Lines(ByVal my_File As String, ByVal my_UTF8 As Boolean) As List(Of String)
-        If Not File.Exists(Config_File(my_File)) Then Return New List(Of String)
-        Return New List(Of String)(File.ReadAllLines(Config_File(my_File), Config_Encoding(my_UTF8)))
+        my_File = Config_File(my_File)
+        If Not File.Exists(my_File) Then Return New List(Of String)
+        Return New List(Of String)(File.ReadAllLines(my_File, Config_Encoding(my_UTF8)))
     End Function
 
     Private Function Config_File(ByVal my_File As String) As String
