@@ -179,4 +179,14 @@ Public Class ConfigTests
                        Next
                    End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ClosingConfig_EndsTheProgram()
+        OnUIThread(Sub()
+                       Dim main As Form_Main = Start()
+                       Pump(0.5)
+                       Forms.Form_Config.Close()
+                       Assert.True(Pump(2, Function() main.IsDisposed))
+                   End Sub)
+    End Sub
 End Class
