@@ -49,9 +49,8 @@ Public Module Module_Internet
             PRV_MD5 = BitConverter.ToString(PRV_Hash.ComputeHash(PRV_File)).Replace("-", "")
         End Using
         If Not String.Equals(PRV_MD5, PRV_Published, StringComparison.OrdinalIgnoreCase) Then
-            MessageBox.Show("WARNING: this program file is not the one published for " & PRG_Title & "." & vbNewLine & _
-                            "It may have been changed or damaged. Please download it again from " & WEB_Site_URL, _
-                            PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            my_MsgBox("WARNING: this program file is not the one published for " & PRG_Title & "." & vbNewLine & _
+                      "It may have been changed or damaged. Please download it again from " & WEB_Site_URL, MessageBoxIcon.Warning, False)
         End If
     End Sub
 

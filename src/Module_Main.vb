@@ -52,8 +52,7 @@ Public Module Module_Main
     Public Function Admin_Rights_Check() As Boolean
         Dim PRV_Principal As New Security.Principal.WindowsPrincipal(Security.Principal.WindowsIdentity.GetCurrent())
         If PRV_Principal.IsInRole(Security.Principal.WindowsBuiltInRole.Administrator) Then Return True
-        MessageBox.Show(PRG_Name & " needs administrator rights to change the programs started at logon.", _
-                        PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        my_MsgBox(PRG_Name & " needs administrator rights to change the programs started at logon.", MessageBoxIcon.Exclamation, False)
         Return False
     End Function
 
@@ -223,8 +222,7 @@ Public Module Module_Main
     End Sub
 
     Public Function my_MsgBox(ByVal my_Text As String, ByVal my_Icon As MessageBoxIcon, ByVal my_YesNo As Boolean) As DialogResult
-        If my_YesNo Then Return MessageBox.Show(my_Text, PRG_Name, MessageBoxButtons.YesNo, my_Icon)
-        Return MessageBox.Show(my_Text, PRG_Name, MessageBoxButtons.OK, my_Icon)
+        Return MessageBox.Show(my_Text, PRG_Name, If(my_YesNo, MessageBoxButtons.YesNo, MessageBoxButtons.OK), my_Icon)
     End Function
 
     ''' <summary>
@@ -246,7 +244,7 @@ Public Module Module_Main
         If my_File = "" Then my_File = DAT_Path & "MSD_Log.txt"
         If my_NewFile Then File.Delete(my_File)
         File.AppendAllText(my_File, Now.ToString("yyyy-MM-dd HH:mm:ss") & " " & my_Text & Environment.NewLine)
-        If my_Show Then MessageBox.Show(my_Text, PRG_Name, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        If my_Show Then my_MsgBox(my_Text, MessageBoxIcon.Exclamation, False)
     End Sub
 
     ''' <summary>
