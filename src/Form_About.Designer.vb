@@ -77,6 +77,7 @@ Partial Class Form_About
         Me.MinimizeBox = False
         Me.MinimumSize = New System.Drawing.Size(511, 142)
         Me.Name = "Form_About"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "About"
         Me.ResumeLayout(False)

@@ -152,7 +152,7 @@ Public Class ConfigTests
     <Fact>
     Public Sub About_ShowsTheProgram_ItsLabelsOpenTheirAddresses()
         OnUIThread(Sub()
-                       Start()
+                       Dim main As Form_Main = Start()
                        Forms.Form_Config.Button_About.PerformClick()
                        Dim about As Form_About = Forms.Form_About
                        Assert.True(about.Visible)
@@ -162,6 +162,11 @@ Public Class ConfigTests
                        Opened(1)
                        UserClick(about.Label_Icons)
                        Assert.Equal({WEB_Site_URL, DAT_Icons_URL}, Opened(2))
+                       about.Close()
+                       Pump(1)
+                       Assert.False(main.IsDisposed)
+                       Forms.Form_Config.Button_Donate.PerformClick()
+                       Assert.True(Pump(5, Function() Forms.Form_Donate.Visible))
                    End Sub)
     End Sub
 
