@@ -122,7 +122,9 @@ Public Class Form_Config
             Try
                 ' Icons are keyed by the file path. If extraction fails, the row uses the shared
                 ' "_no_icon_" image added in Form_Config_Load.
-                PRV_Icon = System.Drawing.Icon.ExtractAssociatedIcon(PRV_FileName).ToBitmap()
+                Using PRV_ExeIcon As Icon = System.Drawing.Icon.ExtractAssociatedIcon(PRV_FileName)
+                    PRV_Icon = PRV_ExeIcon.ToBitmap()
+                End Using
                 PRV_ICON_Name = PRV_FileName
 
             Catch ex As Exception
@@ -156,7 +158,7 @@ Public Class Form_Config
             If PRV_ICON_Name = "" Then
                 PRV_Item.ImageKey = "_no_icon_"
             Else
-                PRV_Icons.Images.Add(PRV_ICON_Name, PRV_Icon)
+                If Not PRV_Icons.Images.ContainsKey(PRV_ICON_Name) Then PRV_Icons.Images.Add(PRV_ICON_Name, PRV_Icon)
                 PRV_Item.ImageKey = PRV_ICON_Name
             End If
 
@@ -248,7 +250,8 @@ Public Class Form_Config
                 PRV_DeleteKey = True
             End If
         ElseIf sender Is TSM_USR_Normal Or sender Is TSM_USR_Delayed Or sender Is TSM_USR_Disabled Then
-            If ListView_USER.SelectedItems.Count = 0 Then Exit Sub
+            ' The placeholder row has no Tag: it is no entry.
+            If ListView_USER.SelectedItems.Count = 0 OrElse ListView_USER.SelectedItems(0).Tag Is Nothing Then Exit Sub
             PRV_RootKey = "USER"
         End If
 
@@ -259,6 +262,7 @@ Public Class Form_Config
         Dim PRV_Reg_Set As String = ""
         Dim PRV_Description As String = ""
         Dim PRV_Path As String = ""
+        Dim PRV_UserHT As Hashtable
 
         ' The menu item Tag decides the target. "Normal" maps to Run itself and "Delayed" to
         ' Run\AutorunsDelayed. Every other tag, including "Delete", takes the Disabled branch. For
@@ -266,14 +270,17 @@ Public Class Form_Config
         If sender.tag = "Normal" Then
             PRV_Reg_Set = ""
             PRV_StatusKey = MSD_INI_Normal
+            PRV_UserHT = HT_USER_Nor
             PRV_Color = Color.White
         ElseIf sender.tag = "Delayed" Then
             PRV_Reg_Set = "\AutorunsDelayed"
             PRV_StatusKey = MSD_INI_Delayed
+            PRV_UserHT = HT_USER_Del
             PRV_Color = Color.Yellow
         Else
             PRV_Reg_Set = "\AutorunsDisabled"
             PRV_StatusKey = MSD_INI_Disabled
+            PRV_UserHT = HT_USER_Dis
             PRV_Color = Color.Gainsboro
         End If
 
@@ -286,11 +293,16 @@ Public Class Form_Config
             PRV_Description = ListView_USER.SelectedItems(0).Text
             PRV_Path = CStr(ListView_USER.SelectedItems(0).Tag)
             ' The entry is passed with True under every status section, the same pattern the user
-            ' delete handler uses. It is then saved once with False under the chosen section.
+            ' delete handler uses. It is then saved once with False under the chosen section. The
+            ' in-memory tables follow, so that a rebuilt list shows the new status.
             Config_Save(PRV_Path, PRV_Description, MSD_INI_Normal, True, True)
             Config_Save(PRV_Path, PRV_Description, MSD_INI_Disabled, True, True)
             Config_Save(PRV_Path, PRV_Description, MSD_INI_Delayed, True, True)
             Config_Save(PRV_Path, PRV_Description, PRV_StatusKey, False, True)
+            HT_USER_Nor.Remove(PRV_Path)
+            HT_USER_Dis.Remove(PRV_Path)
+            HT_USER_Del.Remove(PRV_Path)
+            PRV_UserHT.Add(PRV_Path, PRV_Description)
 
         Else
 
@@ -409,7 +421,7 @@ Public Class Form_Config
     End Sub
     Private Sub TSM_USR_Delete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSM_USR_Delete.Click
 
-        If ListView_USER.SelectedItems.Count = 0 Then Exit Sub
+        If ListView_USER.SelectedItems.Count = 0 OrElse ListView_USER.SelectedItems(0).Tag Is Nothing Then Exit Sub
 
         Dim PRV_BackColor As Color = ListView_USER.SelectedItems(0).BackColor
         ListView_USER.SelectedItems(0).BackColor = Color.Red

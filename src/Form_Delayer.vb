@@ -117,7 +117,7 @@ Public Class Form_Delayer
     Private Sub Timer_Delay_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Delay.Tick
         ' The timer is stopped for the whole tick, so that launching a program and the DoEvents
         ' calls cannot start a second tick inside this one. It is re-enabled at the end only while
-        ' programs remain.
+        ' programs remain and no pause (Pause or Config) came in meanwhile.
         Timer_Delay.Enabled = False
         ' PRV_Countdown is cleared before Close, so FormClosing shuts down without asking for
         ' confirmation.
@@ -172,7 +172,7 @@ Public Class Form_Delayer
                 End Select
                 executeSoftware()
             End If
-            Timer_Delay.Enabled = True
+            If Button_Pause.Text = "Pause" Then Timer_Delay.Enabled = True
         End If
     End Sub
 
@@ -308,7 +308,7 @@ Public Class Form_Delayer
         If new_X < 0 Then
             new_X = 0
         ElseIf Screen.AllScreens.Length = 1 And new_X + Me.Width > Screen.PrimaryScreen.WorkingArea.Width Then
-            new_X = Screen.PrimaryScreen.Bounds.Width - Me.Width
+            new_X = Screen.PrimaryScreen.WorkingArea.Width - Me.Width
         End If
         If new_Y < 0 Then
             new_Y = 0

@@ -83,6 +83,13 @@ Public Class ConfigTests
                        config.TSM_USR_Add.PerformClick()
                        Assert.Equal("The selected file is already in list!", Assert.Single(Boxes.Texts))
                        Assert.Single(config.ListView_USER.Items)
+
+                       ' A status set before the next add keeps its place in the rebuilt list.
+                       SelectRow(config.ListView_USER, "echo")
+                       config.TSM_USR_Normal.PerformClick()
+                       Boxes.Choose(config.OpenFileDialog_EXE, "/bin/cat")
+                       config.TSM_USR_Add.PerformClick()
+                       Assert.Equal({"echo|Normal|echo|/bin/", "cat|Delayed|cat|/bin/"}, Rows(config.ListView_USER))
                    End Sub)
     End Sub
 
@@ -106,6 +113,14 @@ Public Class ConfigTests
                        config.TSM_USR_Delete.PerformClick()
                        Assert.Empty(IO.File.ReadAllLines(UserFile("Disabled")))
                        Assert.Equal(0, HT_USER_Del.Count)
+                       Assert.Equal("Right click to add a new program!", Assert.Single(Rows(config.ListView_USER)))
+
+                       ' The placeholder row is no entry: it takes no status and no delete.
+                       SelectRow(config.ListView_USER, "Right click to add a new program!")
+                       config.TSM_USR_Normal.PerformClick()
+                       config.TSM_USR_Delete.PerformClick()
+                       Assert.Equal(2, Boxes.Texts.Count)
+                       Assert.Empty(IO.File.ReadAllLines(UserFile("Normal")))
                        Assert.Equal("Right click to add a new program!", Assert.Single(Rows(config.ListView_USER)))
                    End Sub)
     End Sub
