@@ -45,7 +45,7 @@ Public Class Form_Delayer
         NotifyIcon_MSD.Text = PRG_Title
         Label_Title.Text = PRG_Title
         ' The label is shrunk to 1 px high so it draws as a divider line.
-        Label_Line.Size = New Point(Label_Line.Width, 1)
+        Label_Line.Size = New Size(Label_Line.Width, 1)
         PRV_Delay_Icon = PictureBox_Icon.Image
         ' With no undelayed user programs, the countdown starts straight at the HKLM group with
         ' its own delay.
@@ -184,7 +184,7 @@ Public Class Form_Delayer
         ' 4 when all are done. A group moves on only after its table is empty.
         Select Case PRV_ExeType
             Case 0
-                If HT_EXE_USER_Nor.Count > 0 Then read_HastTable(HT_EXE_USER_Nor, my_EXE, my_Name)
+                If HT_EXE_USER_Nor.Count > 0 Then read_HashTable(HT_EXE_USER_Nor, my_EXE, my_Name)
                 If HT_EXE_USER_Nor.Count = 0 Then
                     my_NextGroup = "Next programs group to launch: HKLM"
                     ' Only the first switch loads MSD_Timer_Delay here. The other switches keep
@@ -194,21 +194,21 @@ Public Class Form_Delayer
                     PRV_Delay_Icon_Restore = True
                 End If
             Case 1
-                If HT_EXE_HKLM_Del.Count > 0 Then read_HastTable(HT_EXE_HKLM_Del, my_EXE, my_Name)
+                If HT_EXE_HKLM_Del.Count > 0 Then read_HashTable(HT_EXE_HKLM_Del, my_EXE, my_Name)
                 If HT_EXE_HKLM_Del.Count = 0 Then
                     my_NextGroup = "Next programs group to launch: HKCU"
                     PRV_ExeType = 2
                     PRV_Delay_Icon_Restore = True
                 End If
             Case 2
-                If HT_EXE_HKCU_Del.Count > 0 Then read_HastTable(HT_EXE_HKCU_Del, my_EXE, my_Name)
+                If HT_EXE_HKCU_Del.Count > 0 Then read_HashTable(HT_EXE_HKCU_Del, my_EXE, my_Name)
                 If HT_EXE_HKCU_Del.Count = 0 Then
                     my_NextGroup = "Next programs group to launch: USER"
                     PRV_ExeType = 3
                     PRV_Delay_Icon_Restore = True
                 End If
             Case 3
-                If HT_EXE_USER_Del.Count > 0 Then read_HastTable(HT_EXE_USER_Del, my_EXE, my_Name)
+                If HT_EXE_USER_Del.Count > 0 Then read_HashTable(HT_EXE_USER_Del, my_EXE, my_Name)
                 If HT_EXE_USER_Del.Count = 0 Then
                     my_NextGroup = "All programs executed. Closing software."
                     PRV_ExeType = 4
@@ -252,7 +252,7 @@ Public Class Form_Delayer
     ''' after Remove, so the enumerator never moves on over the changed table. Hashtable has no set
     ''' order, so programs in a group start in hash order, not in the order they were added.
     ''' </summary>
-    Private Sub read_HastTable(ByRef my_HT As Hashtable, ByRef my_EXE As String, ByRef my_Name As String)
+    Private Sub read_HashTable(ByRef my_HT As Hashtable, ByRef my_EXE As String, ByRef my_Name As String)
         Dim my_obj As Object
         For Each my_obj In my_HT.Keys
             my_EXE = my_obj
