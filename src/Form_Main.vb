@@ -1,6 +1,6 @@
 Public Class Form_Main
 
-    Private Sub Form_Loader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Init_PRG_Data(Application.ExecutablePath & " /startdelayed")
         If Not Admin_Rights_Check() Then
@@ -102,7 +102,7 @@ Public Class Form_Main
             'Start via Static Command - starts a delayed startup (start via HKEY)
             DAT_Command = True
             ' Only the first argument counts, compared without regard to case.
-            Select Case COMMAND(0).ToString.ToUpper
+            Select Case COMMAND(0).ToUpper
                 Case "/STARTDELAYED"
                     ' The machine and user Run tables are not counted, so with only those entries
                     ' the program exits without a window.
