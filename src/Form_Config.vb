@@ -97,7 +97,7 @@ Public Class Form_Config
     ''' </summary>
     Private Sub RefreshListView(ByRef my_ListView As ListView, ByRef my_HT As Hashtable, ByVal my_Status As String)
 
-        Dim PRV_AppName As Object
+        Dim PRV_AppCommand As Object
         Dim PRV_FileName As String = ""
         Dim PRV_PathFileName As String = ""
         Dim PRV_PathDir As String
@@ -108,16 +108,16 @@ Public Class Form_Config
 
         my_ListView.SmallImageList = PRV_Icons
 
-        For Each PRV_AppName In my_HT.Keys
+        For Each PRV_AppCommand In my_HT.Keys
 
             PRV_Item = New ListViewItem
 
-            PRV_FileName = my_Get_Path(CStr(PRV_AppName))
+            PRV_FileName = my_Get_Path(CStr(PRV_AppCommand))
 
             PRV_canExecute = True
 
-            PRV_Item.Text = CStr(my_HT.Item(PRV_AppName))
-            PRV_Item.Tag = PRV_AppName
+            PRV_Item.Text = CStr(my_HT.Item(PRV_AppCommand))
+            PRV_Item.Tag = PRV_AppCommand
             PRV_Item.SubItems.Add(my_Status)
             Try
                 ' Icons are keyed by the file path. If extraction fails, the row uses the shared
@@ -384,7 +384,6 @@ Public Class Form_Config
 
         Dim PRV_FileName As String = ""
         Dim PRV_AppName As String = ""
-        Dim PRV_AppPath As String = ""
 
         OpenFileDialog_EXE.Multiselect = False
         OpenFileDialog_EXE.Filter = "All files (*.*)|*.*"
@@ -401,7 +400,6 @@ Public Class Form_Config
                    HT_USER_Dis.Item(PRV_FileName) Is Nothing And _
                    HT_USER_Del.Item(PRV_FileName) Is Nothing Then
                     PRV_AppName = System.IO.Path.GetFileNameWithoutExtension(PRV_FileName)
-                    PRV_AppPath = System.IO.Path.GetDirectoryName(PRV_FileName)
                     Config_Save(PRV_FileName, PRV_AppName, MSD_INI_Delayed, False, True)
                     HT_USER_Del.Add(PRV_FileName, PRV_AppName)
                     ' Rebuilds the whole user list, which also drops the placeholder row.
